@@ -735,6 +735,26 @@ retr:
         Next
 
     End Sub
+
+    ''' <summary>
+    ''' Draws a page onto canvas through gc and returns a copy of it: the title at the top, then
+    ''' texts(1) to texts(30) in two columns of fifteen, each after its number (1) to (30), drawn
+    ''' through gyou23 into img3 and copied. 太字 (RadioButton1) draws in fntn what gyou23 and the
+    ''' title draw in fnt.
+    ''' </summary>
+    Public Function peji(texts() As String, title As String) As Bitmap
+        Dim fnt0 As Font = fnt
+        If RadioButton1.Checked Then fnt = fntn
+        gc.Clear(Color.White)
+        gc.DrawString(title, fnt, Brushes.Black, 60, 40)
+        For n As Integer = 1 To 30
+            g3.Clear(Color.White)
+            gyou23(0, 10, "(" & n & ")" & texts(n), 20)
+            gc.DrawImage(img3, New Rectangle(60 + ((n - 1) \ 15) * 620, 150 + ((n - 1) Mod 15) * 118, 300, 100), New Rectangle(0, 0, 300, 100), GraphicsUnit.Pixel)
+        Next
+        fnt = fnt0
+        Return New Bitmap(canvas)
+    End Function
     '*------------------------------------------------
     '*問題群を作る
     '*------------------------------------------------

@@ -67,7 +67,7 @@ Public Class Form35
     ''' </summary>
     Public Shared Function LenB(ByVal stTarget As String) As Integer
         'バイト数を返す
-        LenB = Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(stTarget)
+        LenB = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(stTarget)
     End Function
     '文字列の末尾からiLengthの長さの文字列を返す関数
     '基のstTargetの文字列より大きい場合は、stTargetそのものを返す
@@ -663,6 +663,25 @@ Public Class Form35
             st = st.Remove(0, 1)
         Next
     End Sub
+    ''' <summary>
+    ''' Draws a page onto canvas through gc and returns a copy of it: the title at the top, then
+    ''' texts(1) to texts(30) in two columns of fifteen, each after its number (1) to (30), drawn
+    ''' through gyou23 into img3 and copied. 太字 (RadioButton1) draws in fntn what gyou23 and the
+    ''' title draw in fnt.
+    ''' </summary>
+    Function peji(texts() As String, title As String) As Bitmap
+        Dim fnt0 As Font = fnt
+        If RadioButton1.Checked Then fnt = fntn
+        gc.Clear(Color.White)
+        gc.DrawString(title, fnt, Brushes.Black, 60, 40)
+        For n As Integer = 1 To 30
+            g3.Clear(Color.White)
+            gyou23(0, 10, "(" & n & ")" & texts(n), 20)
+            gc.DrawImage(img3, New Rectangle(60 + ((n - 1) \ 15) * 620, 150 + ((n - 1) Mod 15) * 118, 300, 100), New Rectangle(0, 0, 300, 100), GraphicsUnit.Pixel)
+        Next
+        fnt = fnt0
+        Return New Bitmap(canvas)
+    End Function
     ''' <summary>
     ''' Builds the 30 problems. For slot i it reads the type code from ComboBox i, asks kensaku for
     ''' a problem and its answer, and stores them in mondai(i) and monkotas(i). Index 0 of both
