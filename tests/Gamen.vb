@@ -15,7 +15,9 @@ Public MustInherit Class Gamen
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.IsDisposed Then f.Close()
         Next
+        Dim tmp = Environment.CurrentDirectory
         Environment.CurrentDirectory = moto
+        Directory.Delete(tmp, True)
     End Sub
 
     ''' <summary>

@@ -33,7 +33,7 @@ Public Class InsatuTests
     <InlineData("Form15")>
     <InlineData("Form35")>
     Sub EachSheetPrintsItsPageOnOnePdfPage(name As String)
-        Dim pdf = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"))
+        Dim pdf = Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"))
         Dim before = pdf.GetFiles().Select(Function(x) x.Name).ToList()
         Osu(Hiraku(name), 1)
         For Each title In {"問題", "解答"}
