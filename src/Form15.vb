@@ -145,7 +145,7 @@ Public Class Form15
         For i = 1 To st.Length
 
             Select Case (True)
-                Case Strings.Left(st, 1) >= "a" And Strings.Left(st, i) <= "z"
+                Case Strings.Left(st, 1) >= "a" And Strings.Left(st, 1) <= "z"
                     g.DrawString(Strings.Left(st, 1), fntcc, Brushes.Black, xx + ax, yy - 6 + 2)
                     ' Italic lowercase m and w get 22 px, and other lowercase letters get 15 px.
                     If Strings.Left(st, 1) = "m" Or Strings.Left(st, 1) = "w" Then
@@ -236,7 +236,7 @@ Public Class Form15
                     g.DrawString(sk, fnt, Brushes.Black, xx + ax + 3, yy)
                     ax = ax + sk.Length * 16
                     a = a + sk.Length
-                    g.DrawArc(pen1b, ax - sk.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                    g.DrawArc(pen1b, xx + ax - sk.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
                 Case Strings.Left(st, 1) = "Æ"
                     ' ± is built from a + drawn over a -.
                     g.DrawString("+", fnt, Brushes.Black, xx + ax + 3, yy - 2)
@@ -325,6 +325,14 @@ Public Class Form15
                                 End If
                             End If
                         Next
+                        If k1 = 6 Then
+                            k3 = ix + 5
+                            If k3 > k4 And k4 > 0 Then
+                                g.DrawLine(pen1b, k2, yy - 11, k4, yy - 11)
+                            Else
+                                g.DrawLine(pen1b, k2, yy - 11, k3, yy - 11)
+                            End If
+                        End If
 
                         For k = 0 To sy1.Length - 1
                             If sy1.Substring(k, 1) >= "a" And sy1.Substring(k, 1) <= "z" Then
@@ -366,7 +374,7 @@ Public Class Form15
                                 ix = ix + 10
                             Else
                                 If sy.Substring(k, 1) >= "a" And sy.Substring(k, 1) <= "z" Then
-                                    g.DrawString(sy.Substring(k, 1), fntcc, Brushes.Black, ix, yy - 12 - 5)
+                                    g.DrawString(sy.Substring(k, 1), fntcc, Brushes.Black, ix, yy - 12 - 5 + 2)
                                 Else
                                     g.DrawString(sy.Substring(k, 1), fnt, Brushes.Black, ix, yy - 12)
                                 End If
@@ -451,6 +459,7 @@ retr:
             st = st.Remove(0, 1)
 
         Next
+        zg.Dispose() : zimg.Dispose()
 
     End Sub
 
@@ -475,7 +484,7 @@ retr:
         For i = 1 To st.Length
 
             Select Case (True)
-                Case Strings.Left(st, 1) >= "a" And Strings.Left(st, i) <= "z"
+                Case Strings.Left(st, 1) >= "a" And Strings.Left(st, 1) <= "z"
                     g3.DrawString(Strings.Left(st, 1), fntcc, Brushes.Black, xx + ax, yy - 6 + 2)
                     If Strings.Left(st, 1) = "m" Or Strings.Left(st, 1) = "w" Then
                         ax = ax + 22
@@ -553,7 +562,7 @@ retr:
                     g3.DrawString(sk, fnt, Brushes.Black, xx + ax + 3, yy)
                     ax = ax + sk.Length * 16
                     a = a + sk.Length
-                    g3.DrawArc(pen1b, ax - sk.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                    g3.DrawArc(pen1b, xx + ax - sk.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
                 Case Strings.Left(st, 1) = "Æ"
                     g3.DrawString("+", fnt, Brushes.Black, xx + ax + 3, yy - 2)
                     g3.DrawString("-", fnt, Brushes.Black, xx + ax + 3, yy + 8)
@@ -632,6 +641,14 @@ retr:
                                 End If
                             End If
                         Next
+                        If k1 = 6 Then
+                            k3 = ix + 5
+                            If k3 > k4 And k4 > 0 Then
+                                g3.DrawLine(pen1b, k2, yy - 11, k4, yy - 11)
+                            Else
+                                g3.DrawLine(pen1b, k2, yy - 11, k3, yy - 11)
+                            End If
+                        End If
 
                         For k = 0 To sy1.Length - 1
                             If sy1.Substring(k, 1) >= "a" And sy1.Substring(k, 1) <= "z" Then
@@ -733,6 +750,7 @@ retr:
             st = st.Remove(0, 1)
 
         Next
+        zg.Dispose() : zimg.Dispose()
 
     End Sub
 
@@ -951,13 +969,14 @@ retr:
     End Sub
 
     ''' <summary>
-    ''' kensaku maps a type code A1 to A7 to the matching Form11 generator. It returns the problem
-    ''' in element 0 and the answer in element 1. Any other code returns two empty strings.
+    ''' kensaku maps a type code A1 to A7, in either case, to the matching Form11 generator. It
+    ''' returns the problem in element 0 and the answer in element 1. Any other code returns two
+    ''' empty strings.
     ''' </summary>
     Public Function kensaku(st As String) As String()
         Dim s2(2) As String, s6$, s8$
         s6 = "" : s8 = ""
-        Dim kka As String = st
+        Dim kka As String = UCase(st)
         Select Case kka
             Case "A1"
                 ' The generator must run before dai and kota are read, because the text is taken

@@ -205,7 +205,7 @@ Public Class Form35
                 g.DrawString(jj, fnt, Brushes.Black, xx + i + 3, yy)
                 i = i + jj.Length * 16
                 uu = uu + jj.Length
-                g.DrawArc(pen1b, i - jj.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g.DrawArc(pen1b, xx + i - jj.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "Æ" Then
                 g.DrawString("+", fnt, Brushes.Black, xx + i + 3, yy - 2)
                 g.DrawString("-", fnt, Brushes.Black, xx + i + 3, yy + 8)
@@ -287,6 +287,14 @@ Public Class Form35
                             End If
                         End If
                     Next
+                    If a1 = 6 Then
+                        mm = xx2 + 5
+                        If mm > hh And hh > 0 Then
+                            g.DrawLine(pen1b, l, yy - 11, hh, yy - 11)
+                        Else
+                            g.DrawLine(pen1b, l, yy - 11, mm, yy - 11)
+                        End If
+                    End If
                     For kk = 0 To hde.Length - 1
                         If hde.Substring(kk, 1) >= "a" And hde.Substring(kk, 1) <= "z" Then
                             g.DrawString(hde.Substring(kk, 1), fntcc, Brushes.Black, xx + i + 5 + 15 * kk, 23 + yy - 12 - 5 + 2)
@@ -324,7 +332,7 @@ Public Class Form35
                             g.DrawString("2", fntt, Brushes.Black, xx2 + 4, yy - 12)
                             xx2 = xx2 + 10
                         ElseIf jj.Substring(kk, 1) >= "a" And jj.Substring(kk, 1) <= "z" Then
-                            g.DrawString(jj.Substring(kk, 1), fntcc, Brushes.Black, xx2, yy - 12 - 5)
+                            g.DrawString(jj.Substring(kk, 1), fntcc, Brushes.Black, xx2, yy - 12 - 5 + 2)
                             xx2 = xx2 + 14
                         Else
                             g.DrawString(jj.Substring(kk, 1), fnt, Brushes.Black, xx2, yy - 12)
@@ -398,6 +406,7 @@ Public Class Form35
             End If
             st = st.Remove(0, 1)
         Next
+        gm.Dispose() : imm.Dispose()
     End Sub
     ''' <summary>
     ''' Follows the same layout rules as gyou2 but draws on g3 (the 300x600 image) instead of g. A
@@ -493,7 +502,7 @@ Public Class Form35
                 g3.DrawString(jj, fnt, Brushes.Black, xx + i + 3, yy)
                 i = i + jj.Length * 16
                 uu = uu + jj.Length
-                g3.DrawArc(pen1b, i - jj.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g3.DrawArc(pen1b, xx + i - jj.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "Æ" Then
                 g3.DrawString("+", fnt, Brushes.Black, xx + i + 3, yy - 2)
                 g3.DrawString("-", fnt, Brushes.Black, xx + i + 3, yy + 8)
@@ -566,6 +575,14 @@ Public Class Form35
                             End If
                         End If
                     Next
+                    If a1 = 6 Then
+                        mm = xx2 + 5
+                        If mm > hh And hh > 0 Then
+                            g3.DrawLine(pen1b, l, yy - 11, hh, yy - 11)
+                        Else
+                            g3.DrawLine(pen1b, l, yy - 11, mm, yy - 11)
+                        End If
+                    End If
                     For kk = 0 To hde.Length - 1
                         If hde.Substring(kk, 1) >= "a" And hde.Substring(kk, 1) <= "z" Then
                             g3.DrawString(hde.Substring(kk, 1), fntcc, Brushes.Black, xx + i + 5 + 15 * kk, 23 + yy - 12 - 5 + 2)
@@ -662,6 +679,7 @@ Public Class Form35
             End If
             st = st.Remove(0, 1)
         Next
+        gm.Dispose() : imm.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a page onto canvas through gc and returns a copy of it: the title at the top, then
@@ -912,9 +930,10 @@ Public Class Form35
 
 
     ''' <summary>
-    ''' Maps a type code to a generator on Form11, Form21 or Form31 (A, B or C), runs it, and then
-    ''' reads that form's dai and kota as problem and answer. Returns a three-element array in which
-    ''' only 0 (problem) and 1 (answer) are set. An unknown code returns two empty strings.
+    ''' Maps a type code, in either case, to a generator on Form11, Form21 or Form31 (A, B or C),
+    ''' runs it, and then reads that form's dai and kota as problem and answer. Returns a
+    ''' three-element array in which only 0 (problem) and 1 (answer) are set. An unknown code
+    ''' returns two empty strings.
     ''' </summary>
     Function kensaku(st As String) As String()
         Dim kota1, kota2 As String
@@ -922,7 +941,7 @@ Public Class Form35
         kota1 = ""
         kota2 = ""
 
-        Select Case st
+        Select Case UCase(st)
 
             Case "A1"
 

@@ -51,6 +51,28 @@ Public Class InsatuTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A root over a longer denominator keeps its bar, and an arc stays over its text when the
+    ''' text starts right of 0, in both of gyou2 and gyou23.
+    ''' </summary>
+    <Theory>
+    <InlineData("Form15")>
+    <InlineData("Form35")>
+    Sub TheRootBarAndTheArcAreDrawnOverTheirText(name As String)
+        Dim f As Object = Hiraku(name)
+        Dim field = Function(n As String) f.GetType().GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+        For Each n In {"", "3"}
+            Dim img As Bitmap = field("img" & n), g As Graphics = field("g" & n)
+            Dim draw = Function(xx As Integer, st As String)
+                           g.Clear(Color.White)
+                           CallByName(f, "gyou2" & n, CallType.Method, xx, 10, st, 20)
+                           Return Pixels(img)
+                       End Function
+            Assert.Equal(15, Sumi(draw(0, "#√2/100#"), img.Width, New Rectangle(28, 11, 15, 1)))
+            Assert.Equal(0, Sumi(draw(100, "¢AB¢"), img.Width, New Rectangle(0, 0, 100, 60)))
+        Next
+    End Sub
+
     <Theory>
     <InlineData("Form15")>
     <InlineData("Form35")>

@@ -11,13 +11,19 @@ Public Class MondaiTests
                 If c = "A"c Then Yield {"Form15", c & n}
             Next
         Next
+        ' A code typed in lowercase passes the list check and must give problems too.
+        Yield {"Form15", "a2"}
+        Yield {"Form35", "c3"}
     End Function
 
     <Theory, MemberData(NameOf(Codes))>
     Sub OneCodeInEverySlotGivesThirtyDifferentSolvedProblems(name As String, code As String)
         Dim f = Hiraku(name)
+        ' The code goes into the edit box, as typing puts it there. Setting Text would pick the
+        ' list item that matches it in any case.
+        Dim box = GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         For n = 1 To 30
-            Waku(f, n).Text = code
+            CType(box.GetValue(Waku(f, n)), TextBox).Text = code
         Next
         Assert.Empty(Osu(f, 1))
         Dim mondai As String() = CObj(f).mondai, kotae As String() = CObj(f).monkotas
