@@ -285,15 +285,15 @@ Public Class Form15
                     If sy1 = "1" Then
                         g.DrawString(sy, fnt, Brushes.Black, xx + ax, yy)
                         ax = ax + sy.Length * 15
-                        a = a + sy.ToString.Length
+                        a = a + sy.Length
                         GoTo retr
                     End If
-                    If sy.ToString.Length < sy1.ToString.Length Then
+                    If sy.Length < sy1.Length Then
 
                         ' This offsets the shorter part by half a 14 px character per extra
                         ' character. For example, numerator 1 over denominator 12 gives ib = 7, so
                         ' the 1 sits 7 px to the right.
-                        ib = (sy1.ToString.Length - sy.ToString.Length) * 7
+                        ib = (sy1.Length - sy.Length) * 7
                         ix = xx + ax + 5
                         ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
@@ -344,17 +344,17 @@ Public Class Form15
                         ' Here the bar length comes from the denominator. For example, a
                         ' denominator of 12 gives ix1 = 31, and the bar runs from ax + 5 to ax +
                         ' 44.
-                        ix1 = sy1.ToString.Length * 13 + 5
+                        ix1 = sy1.Length * 13 + 5
                         g.DrawLine(pen1b, xx + ax + 5, 25 + yy - 12, xx + ax + ix1 + 13, 25 + yy - 12) '↓
                         ax = ax + ix1 + 7 + 5
-                        a = a + sy1.ToString.Length + 1
+                        a = a + sy1.Length + 1
 
                     Else
 
                         ' The numerator is as long as the denominator or longer, so the
                         ' denominator is shifted by ib, plus ka = 2 when the numerator holds a
                         ' root sign.
-                        ib = (sy.ToString.Length - sy1.ToString.Length) * 7
+                        ib = (sy.Length - sy1.Length) * 7
                         ix = xx + ax + 5
                         ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
@@ -408,10 +408,10 @@ Public Class Form15
                         Next
                         ' Example: numerator √3+1 (4 characters) gives ix1 = 61, and with k1 = 6
                         ' the bar ends at ax + 74.
-                        ix1 = sy.ToString.Length * 14 + 5
+                        ix1 = sy.Length * 14 + 5
                         g.DrawLine(pen1b, xx + ax + 5, 25 + yy - 12, xx + ax + ix1 + 7 + k1, 25 + yy - 12) '↓
                         ax = ax + ix1 + 7 + 5 + k1 - 5
-                        a = a + sy.ToString.Length + 1
+                        a = a + sy.Length + 1
 
                     End If
 ' retr is at the end of the # case. The GoTo skips the stacked drawing and leaves the Select, so
@@ -604,12 +604,12 @@ retr:
                     If sy1 = "1" Then
                         g3.DrawString(sy, fnt, Brushes.Black, xx + ax, yy)
                         ax = ax + sy.Length * 15
-                        a = a + sy.ToString.Length
+                        a = a + sy.Length
                         GoTo retr
                     End If
-                    If sy.ToString.Length < sy1.ToString.Length Then
+                    If sy.Length < sy1.Length Then
 
-                        ib = (sy1.ToString.Length - sy.ToString.Length) * 7
+                        ib = (sy1.Length - sy.Length) * 7
                         ix = xx + ax + 5
                         ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
@@ -657,14 +657,14 @@ retr:
                                 g3.DrawString(sy1.Substring(k, 1), fnt, Brushes.Black, xx + ax + 5 + 15 * k, 23 + yy - 12)
                             End If
                         Next
-                        ix1 = sy1.ToString.Length * 13 + 5
+                        ix1 = sy1.Length * 13 + 5
                         g3.DrawLine(pen1b, xx + ax + 5, 25 + yy - 12, xx + ax + ix1 + 13, 25 + yy - 12) '↓
                         ax = ax + ix1 + 7 + 5
-                        a = a + sy1.ToString.Length + 1
+                        a = a + sy1.Length + 1
 
                     Else
 
-                        ib = (sy.ToString.Length - sy1.ToString.Length) * 7
+                        ib = (sy.Length - sy1.Length) * 7
                         ix = xx + ax + 5
                         ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
@@ -714,10 +714,10 @@ retr:
                                 g3.DrawString(sy1.Substring(k, 1), fnt, Brushes.Black, xx + ax + 5 + ib + ka + 15 * k, 23 + yy - 12)
                             End If
                         Next
-                        ix1 = sy.ToString.Length * 14 + 5
+                        ix1 = sy.Length * 14 + 5
                         g3.DrawLine(pen1b, xx + ax + 5, 25 + yy - 12, xx + ax + ix1 + 7 + k1, 25 + yy - 12) '↓
                         ax = ax + ix1 + 7 + 5 + k1 - 5
-                        a = a + sy.ToString.Length + 1
+                        a = a + sy.Length + 1
 
                     End If
 ' Same as in gyou2: the GoTo only skips to the end of the # case.

@@ -246,11 +246,11 @@ Public Class Form35
                 ElseIf hde = "1" Then
                     g.DrawString(jj, fnt, Brushes.Black, xx + i, yy)
                     i = i + jj.Length * 15
-                    uu = uu + jj.ToString.Length
-                ElseIf jj.ToString.Length < hde.ToString.Length Then
+                    uu = uu + jj.Length
+                ElseIf jj.Length < hde.Length Then
                     ' The shorter of numerator and denominator is shifted right 7 px per character
                     ' of difference to centre it. For "#1/12#" the 1 moves 7 px.
-                    xx1 = (hde.ToString.Length - jj.ToString.Length) * 7
+                    xx1 = (hde.Length - jj.Length) * 7
 
                     xx2 = xx + i + 5
                     a1 = 0
@@ -305,12 +305,12 @@ Public Class Form35
 
                     ' Worked example for "#1/12#": j = 2*13+5 = 31, the bar is 39 px long, and the
                     ' pen moves on 43 px.
-                    j = hde.ToString.Length * 13 + 5
+                    j = hde.Length * 13 + 5
                     g.DrawLine(pen1b, xx + i + 5, 25 + yy - 12, xx + i + j + 13, 25 + yy - 12)
                     i = i + j + 7 + 5
-                    uu = uu + hde.ToString.Length + 1
+                    uu = uu + hde.Length + 1
                 Else
-                    xx1 = (jj.ToString.Length - hde.ToString.Length) * 7
+                    xx1 = (jj.Length - hde.Length) * 7
                     xx2 = xx + i + 5
                     a1 = 0
                     l = 0
@@ -364,10 +364,10 @@ Public Class Form35
                     Next
                     ' Worked example for "#12/5#": j = 2*14+5 = 33. With no root, the bar ends at
                     ' xx+i+40 and the pen moves on 40 px. A root adds 6 px to both.
-                    j = jj.ToString.Length * 14 + 5
+                    j = jj.Length * 14 + 5
                     g.DrawLine(pen1b, xx + i + 5, 25 + yy - 12, xx + i + j + 7 + a1, 25 + yy - 12)
                     i = i + j + 7 + 5 + a1 - 5
-                    uu = uu + jj.ToString.Length + 1
+                    uu = uu + jj.Length + 1
                 End If
             Else
                 g.DrawString(Strings.Left(st, 1), fnt, Brushes.Black, xx + i, yy)
@@ -538,9 +538,9 @@ Public Class Form35
                 ElseIf hde = "1" Then
                     g3.DrawString(jj, fnt, Brushes.Black, xx + i, yy)
                     i = i + jj.Length * 15
-                    uu = uu + jj.ToString.Length
-                ElseIf jj.ToString.Length < hde.ToString.Length Then
-                    xx1 = (hde.ToString.Length - jj.ToString.Length) * 7
+                    uu = uu + jj.Length
+                ElseIf jj.Length < hde.Length Then
+                    xx1 = (hde.Length - jj.Length) * 7
 
                     xx2 = xx + i + 5
                     a1 = 0
@@ -591,12 +591,12 @@ Public Class Form35
                         End If
                     Next
 
-                    j = hde.ToString.Length * 13 + 5
+                    j = hde.Length * 13 + 5
                     g3.DrawLine(pen1b, xx + i + 5, 25 + yy - 12, xx + i + j + 13, 25 + yy - 12)
                     i = i + j + 7 + 5
-                    uu = uu + hde.ToString.Length + 1
+                    uu = uu + hde.Length + 1
                 Else
-                    xx1 = (jj.ToString.Length - hde.ToString.Length) * 7
+                    xx1 = (jj.Length - hde.Length) * 7
                     xx2 = xx + i + 5
                     a1 = 0
                     l = 0
@@ -646,10 +646,10 @@ Public Class Form35
                             g3.DrawString(hde.Substring(kk, 1), fnt, Brushes.Black, xx + i + 5 + xx1 + o4 + 15 * kk, 23 + yy - 12)
                         End If
                     Next
-                    j = jj.ToString.Length * 14 + 5
+                    j = jj.Length * 14 + 5
                     g3.DrawLine(pen1b, xx + i + 5, 25 + yy - 12, xx + i + j + 7 + a1, 25 + yy - 12)
                     i = i + j + 7 + 5 + a1 - 5
-                    uu = uu + jj.ToString.Length + 1
+                    uu = uu + jj.Length + 1
                 End If
             Else
                 g3.DrawString(Strings.Left(st, 1), fnt, Brushes.Black, xx + i, yy)
