@@ -125,8 +125,8 @@ Public Class Form15
     Public Sub gyou2(xx As Integer, yy As Integer, st As String, su As Integer)
         ' gyou2 draws st onto img through g, starting at (xx, yy), with the markup tokens handled
         ' below and automatic line wrapping.
-        Dim ix As Integer, ix1 As Integer, k As Integer, i As Integer, ib As Integer, it As Integer, sy As String, sk As String, sa As String
-        Dim sx As String, sy1 As String, s1 As String, stt As String
+        Dim ix As Integer, ix1 As Integer, k As Integer, i As Integer, ib As Integer, sy As String, sk As String, sa As String
+        Dim sy1 As String
 
         'イメージコンポーネントを出力する
         Dim zimg As New Bitmap(50, 100)
@@ -140,7 +140,7 @@ Public Class Form15
         yy = 12 + yy
         Dim a As Integer
         Dim ax As Integer = 0
-        Dim k1 As Integer, k2 As Integer, k3 As Integer, k4 As Integer, k5 As Integer, ka As Integer
+        Dim k1 As Integer, k2 As Integer, k3 As Integer, k4 As Integer, ka As Integer
 
         For i = 1 To st.Length
 
@@ -295,7 +295,6 @@ Public Class Form15
                         ' the 1 sits 7 px to the right.
                         ib = (sy1.Length - sy.Length) * 7
                         ix = xx + ax + 5
-                        ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
                         For k = 0 To sy.Length - 1
                             If sy.Substring(k, 1) = "√" Then
@@ -356,7 +355,6 @@ Public Class Form15
                         ' root sign.
                         ib = (sy.Length - sy1.Length) * 7
                         ix = xx + ax + 5
-                        ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
                         For k = 0 To sy.Length - 1
                             If sy.Substring(k, 1) = "√" Then
@@ -452,7 +450,7 @@ retr:
                     ' string as long as the remaining passes need.
                     st = st + " " : st = st.Remove(0, 1)
                 End If
-                k = ax : a = 0
+                a = 0
                 yy = yy + iy : ax = 0
             End If
 
@@ -468,8 +466,8 @@ retr:
     ''' g3. A change in one routine must be repeated in the other.
     ''' </summary>
     Public Sub gyou23(xx As Integer, yy As Integer, st As String, su As Integer)
-        Dim ix As Integer, ix1 As Integer, k As Integer, i As Integer, ib As Integer, it As Integer, sy As String, sk As String, sa As String
-        Dim sx As String, sy1 As String, s1 As String, stt As String
+        Dim ix As Integer, ix1 As Integer, k As Integer, i As Integer, ib As Integer, sy As String, sk As String, sa As String
+        Dim sy1 As String
 
         'イメージコンポーネントを出力する
         Dim zimg As New Bitmap(50, 100)
@@ -479,7 +477,7 @@ retr:
         yy = 12 + yy
         Dim a As Integer
         Dim ax As Integer = 0
-        Dim k1 As Integer, k2 As Integer, k3 As Integer, k4 As Integer, k5 As Integer, ka As Integer
+        Dim k1 As Integer, k2 As Integer, k3 As Integer, k4 As Integer, ka As Integer
 
         For i = 1 To st.Length
 
@@ -611,7 +609,6 @@ retr:
 
                         ib = (sy1.Length - sy.Length) * 7
                         ix = xx + ax + 5
-                        ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
                         For k = 0 To sy.Length - 1
                             If sy.Substring(k, 1) = "√" Then
@@ -666,7 +663,6 @@ retr:
 
                         ib = (sy.Length - sy1.Length) * 7
                         ix = xx + ax + 5
-                        ix = ix
                         k1 = 0 : k2 = 0 : k3 = 0 : ka = 0 : k4 = 0
                         For k = 0 To sy.Length - 1
                             If sy.Substring(k, 1) = "√" Then
@@ -743,7 +739,7 @@ retr:
                     g3.DrawString(Mid(st, 2, 1), fnt, Brushes.Black, xx + ax, yy)
                     st = st + " " : st = st.Remove(0, 1)
                 End If
-                k = ax : a = 0
+                a = 0
                 yy = yy + iy : ax = 0
             End If
 
@@ -779,7 +775,7 @@ retr:
     Public Sub mon1()
         ' mon1 builds one problem and its answer for each of the 30 slots, using the type chosen
         ' in that slot's combo box.
-        Dim i%, j%, dami$, dami1$, kotaa$
+        Dim i%, j%
         Dim bool1 As Boolean
         Dim b01$ = "", b02$, b03$
         Dim s3(2) As String
@@ -1254,7 +1250,6 @@ retr:
     ''' without reopening the form. A missing folder is created here as well, with its message.
     ''' </summary>
     Private Sub ComboBox37_MouseMove(sender As Object, e As MouseEventArgs) Handles ComboBox37.MouseMove
-        Dim reader As StreamReader = Nothing
         Dim dirName As String
         dirName = Path.GetFullPath(".\dataNE11\")
         Dim path1 As String = dirName
@@ -1281,7 +1276,6 @@ retr:
     End Sub
 
     Private Sub ComboBox38_MouseMove(sender As Object, e As MouseEventArgs) Handles ComboBox38.MouseMove
-        Dim reader As StreamReader = Nothing
         Dim dirName As String
         dirName = Path.GetFullPath(".\dataNE11\")
         Dim path1 As String = dirName

@@ -99,7 +99,7 @@ Public Class Form35
         Return stResult
     End Function
     Sub gyou2(ByVal xx As Integer, ByVal yy As Integer, ByVal st As String, ByVal su As Integer)
-        Dim i, j, k, l, le2, le1, rr, hh, uu, mm, o4, xx1, xx2, a1, a2, st1, st2, kk As Integer
+        Dim i, j, k, l, le2, le1, rr, hh, uu, mm, o4, xx1, xx2, a1, kk As Integer
         Dim jj As String
         Dim hde As String
         Dim imm As New Bitmap(50, 100)
@@ -398,8 +398,6 @@ Public Class Form35
                     st = st.Remove(0, 1)
                 End If
 
-                a2 = i
-
                 uu = 0
                 yy = yy + le1
                 i = 0
@@ -414,7 +412,7 @@ Public Class Form35
     ''' differently.
     ''' </summary>
     Sub gyou23(ByVal xx As Integer, ByVal yy As Integer, ByVal st As String, ByVal su As Integer)
-        Dim i, j, k, l, le2, le1, rr, hh, uu, mm, o4, xx1, xx2, a1, a2, st1, st2, kk As Integer
+        Dim i, j, k, l, le2, le1, rr, hh, uu, mm, o4, xx1, xx2, a1, kk As Integer
         Dim jj As String
         Dim hde As String
         Dim imm As New Bitmap(50, 100)
@@ -670,8 +668,6 @@ Public Class Form35
                     st = st & " "
                     st = st.Remove(0, 1)
                 End If
-
-                a2 = i
 
                 uu = 0
                 yy = yy + le1
@@ -1420,8 +1416,6 @@ Public Class Form35
     ''' </summary>
     Private Sub ComboBox37_MouseMove(sender As Object, e As MouseEventArgs) Handles ComboBox37.MouseMove
 
-        Dim sr As System.IO.StreamReader = Nothing
-
         Dim dataDir As String = System.IO.Path.GetFullPath(".\dataNE33\")
         'フォルダーが存在するかどうか
         If System.IO.Directory.Exists(dataDir) = 0 Then
@@ -1449,8 +1443,6 @@ Public Class Form35
     ''' Does the same as ComboBox37_MouseMove, so hovering over either box refreshes both lists.
     ''' </summary>
     Private Sub ComboBox38_MouseMove(sender As Object, e As MouseEventArgs) Handles ComboBox38.MouseMove
-
-        Dim sr As System.IO.StreamReader = Nothing
 
         Dim dataDir As String = System.IO.Path.GetFullPath(".\dataNE33\")
         'フォルダーが存在するかどうか
