@@ -972,8 +972,7 @@ retr:
     Public Function kensaku(st As String) As String()
         Dim s2(2) As String, s6$, s8$
         s6 = "" : s8 = ""
-        Dim kka As String = UCase(st)
-        Select Case kka
+        Select Case UCase(st)
             Case "A1"
                 ' The generator must run before dai and kota are read, because the text is taken
                 ' from Form11's fields after the call.
@@ -1124,12 +1123,11 @@ retr:
         ' The relative path resolves against the current working directory, so saving and loading
         ' only see the same folder when the program runs from the same directory.
         dirName = Path.GetFullPath(".\dataNE11\")
-        Dim path1 As String = dirName
 
-        If System.IO.Directory.Exists(path1) Then
+        If System.IO.Directory.Exists(dirName) Then
 
         Else
-            MessageBox.Show("フォルダー[" + path1 + "]は存在しませんので，作成します。") '(1)存在確認
+            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '(1)存在確認
             System.IO.Directory.CreateDirectory(dirName) '(2)
         End If
 
@@ -1252,12 +1250,11 @@ retr:
     Private Sub ComboBox37_MouseMove(sender As Object, e As MouseEventArgs) Handles ComboBox37.MouseMove
         Dim dirName As String
         dirName = Path.GetFullPath(".\dataNE11\")
-        Dim path1 As String = dirName
 
-        If System.IO.Directory.Exists(path1) Then
+        If System.IO.Directory.Exists(dirName) Then
 
         Else
-            MessageBox.Show("フォルダー[" + path1 + "]は存在しませんので，作成します。") '(1)存在確認
+            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '(1)存在確認
             System.IO.Directory.CreateDirectory(dirName) '(2)
         End If
         ComboBox37.Items.Clear()
@@ -1278,12 +1275,11 @@ retr:
     Private Sub ComboBox38_MouseMove(sender As Object, e As MouseEventArgs) Handles ComboBox38.MouseMove
         Dim dirName As String
         dirName = Path.GetFullPath(".\dataNE11\")
-        Dim path1 As String = dirName
 
-        If System.IO.Directory.Exists(path1) Then
+        If System.IO.Directory.Exists(dirName) Then
 
         Else
-            MessageBox.Show("フォルダー[" + path1 + "]は存在しませんので，作成します。") '(1)存在確認
+            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '(1)存在確認
             System.IO.Directory.CreateDirectory(dirName) '(2)
         End If
         ComboBox37.Items.Clear()
