@@ -1127,8 +1127,8 @@ retr:
         If System.IO.Directory.Exists(dirName) Then
 
         Else
-            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '(1)存在確認
-            System.IO.Directory.CreateDirectory(dirName) '(2)
+            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '存在確認
+            System.IO.Directory.CreateDirectory(dirName)
         End If
 
         ' The folder is created even when no file name is given, because this check comes after.
@@ -1254,15 +1254,14 @@ retr:
         If System.IO.Directory.Exists(dirName) Then
 
         Else
-            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '(1)存在確認
-            System.IO.Directory.CreateDirectory(dirName) '(2)
+            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '存在確認
+            System.IO.Directory.CreateDirectory(dirName)
         End If
         ComboBox37.Items.Clear()
         ComboBox38.Items.Clear()
         Dim files As String() = System.IO.Directory.GetFiles(dirName)
         Dim file As String
         For Each file In files
-            '(3)
             Me.ComboBox37.Items.Add(System.IO.Path.GetFileName(file))
         Next
 
@@ -1279,15 +1278,14 @@ retr:
         If System.IO.Directory.Exists(dirName) Then
 
         Else
-            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '(1)存在確認
-            System.IO.Directory.CreateDirectory(dirName) '(2)
+            MessageBox.Show("フォルダー[" + dirName + "]は存在しませんので，作成します。") '存在確認
+            System.IO.Directory.CreateDirectory(dirName)
         End If
         ComboBox37.Items.Clear()
         ComboBox38.Items.Clear()
         Dim files As String() = System.IO.Directory.GetFiles(dirName)
         Dim file As String
         For Each file In files
-            '(3)
             Me.ComboBox37.Items.Add(System.IO.Path.GetFileName(file))
         Next
 
