@@ -1202,7 +1202,7 @@ Public Class Form35
     ''' <summary>
     ''' Closing this form also closes the two print forms it opened.
     ''' </summary>
-    Private Sub Form15_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed
+    Private Sub Form35_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed
         Form36.Close()
         Form37.Close()
 
@@ -1474,7 +1474,7 @@ Public Class Form35
     ''' passes the print check but yields an empty problem. The default texts "C1" to "C6" set in
     ''' the designer are in this list, so they pass the print check unchanged.
     ''' </summary>
-    Private Sub Form15_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form35_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ComboBox1.Items.Clear()
         ComboBox2.Items.Clear()
         ComboBox3.Items.Clear()
