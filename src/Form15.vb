@@ -776,10 +776,11 @@ retr:
         ' mon1 builds one problem and its answer for each of the 30 slots, using the type chosen
         ' in that slot's combo box.
         Dim i%, j%
-        Dim bool1 As Boolean
-        Dim b01$ = "", b02$, b03$
-        Dim s3(2) As String
-        b01 = ""
+        Dim hanpuku As Boolean
+        ' kota11, kota22 and za hide the fields of the same names, which stay untouched here.
+        Dim kami$ = "", kota11$, kota22$
+        Dim za(2) As String
+        kami = ""
         ' The count of 30 matches the thirty slot combo boxes. mondai and monkotas are filled at
         ' indices 1 to 30 only.
         monnum = 30
@@ -793,174 +794,174 @@ retr:
         For i = 1 To monnum
             j = j + 1
             Do
-                b03 = ""
-                b02 = ""
-                bool1 = False
+                kota22 = ""
+                kota11 = ""
+                hanpuku = False
                 ' The generator is called again on every retry, so a retry can produce a different
                 ' problem of the same type.
                 Select Case i
                     Case 1
-                        b01 = ComboBox1.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox1.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 2
-                        b01 = ComboBox2.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox2.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 3
-                        b01 = ComboBox3.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox3.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 4
-                        b01 = ComboBox4.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox4.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 5
-                        b01 = ComboBox5.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox5.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 6
-                        b01 = ComboBox6.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox6.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 7
-                        b01 = ComboBox7.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox7.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 8
-                        b01 = ComboBox8.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox8.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 9
-                        b01 = ComboBox9.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox9.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 10
-                        b01 = ComboBox10.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox10.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 11
-                        b01 = ComboBox11.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox11.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 12
-                        b01 = ComboBox12.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox12.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 13
-                        b01 = ComboBox13.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox13.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 14
-                        b01 = ComboBox14.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox14.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 15
-                        b01 = ComboBox15.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox15.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 16
-                        b01 = ComboBox16.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox16.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 17
-                        b01 = ComboBox17.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox17.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 18
-                        b01 = ComboBox18.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox18.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 19
-                        b01 = ComboBox19.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox19.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 20
-                        b01 = ComboBox20.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox20.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 21
-                        b01 = ComboBox21.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox21.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 22
-                        b01 = ComboBox22.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox22.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 23
-                        b01 = ComboBox23.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox23.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 24
-                        b01 = ComboBox24.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox24.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 25
-                        b01 = ComboBox25.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox25.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 26
-                        b01 = ComboBox26.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox26.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 27
-                        b01 = ComboBox27.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox27.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 28
-                        b01 = ComboBox28.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox28.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 29
-                        b01 = ComboBox29.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox29.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                     Case 30
-                        b01 = ComboBox30.Text
-                        s3 = kensaku(b01)
-                        b02 = s3(0)
-                        b03 = s3(1)
+                        kami = ComboBox30.Text
+                        za = kensaku(kami)
+                        kota11 = za(0)
+                        kota22 = za(1)
                 End Select
 
                 ' This compares against the stored slots. During this pass only the earlier slots
                 ' hold problems, and the later ones are still cleared. Equal problem text forces
                 ' another try.
                 For k As Integer = 1 To monnum - 1
-                    If b02 = mondai(k) Then bool1 = True
+                    If kota11 = mondai(k) Then hanpuku = True
                 Next
-            Loop Until bool1 = False
+            Loop Until hanpuku = False
             ' j always equals i here, so a problem and its answer share the slot's index.
-            mondai(j) = b02
-            monkotas(j) = b03
+            mondai(j) = kota11
+            monkotas(j) = kota22
         Next
     End Sub
 
@@ -970,36 +971,36 @@ retr:
     ''' empty strings.
     ''' </summary>
     Public Function kensaku(st As String) As String()
-        Dim s2(2) As String, s6$, s8$
-        s6 = "" : s8 = ""
+        Dim kotta(2) As String, kota1$, kota2$
+        kota1 = "" : kota2 = ""
         Select Case UCase(st)
             Case "A1"
                 ' The generator must run before dai and kota are read, because the text is taken
                 ' from Form11's fields after the call.
                 Form11.Nijiequ11()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
             Case "A2"
                 Form11.Nijiequ12()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
             Case "A3"
                 Form11.Nijiequ13()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
             Case "A4"
                 Form11.Nijiequ14()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
             Case "A5"
                 Form11.Nijiequ15()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
             Case "A6"
                 Form11.Nijiequ16()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
             Case "A7"
                 Form11.Nijiequ17()
-                s6 = Form11.dai : s8 = Form11.kota
+                kota1 = Form11.dai : kota2 = Form11.kota
         End Select
-        s2(0) = s6
-        s2(1) = s8
-        Return s2
+        kotta(0) = kota1
+        kotta(1) = kota2
+        Return kotta
     End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
